@@ -1,0 +1,81 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Mono.Data.Sqlite
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Each test starts Form1 as the program does, in a new folder that holds exam.mdb made from the
+' shipped exam.sql and the given files, answers the exam-name prompt and clicks the form's buttons.
+Public Class Form1Tests
+    Implements IDisposable
+
+    Private ReadOnly home As String = Environment.CurrentDirectory
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private form As Form1
+
+    Private Sub Start(ByVal examName As String, ByVal ParamArray files() As String)
+        Directory.CreateDirectory(folder)
+        Sql(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "exam.sql")))
+        For Each name As String In files
+            File.WriteAllText(Path.Combine(folder, name), "")
+        Next
+        Environment.CurrentDirectory = folder
+        form = New Form1
+        Dim answer As New Timer With {.Interval = 50}
+        AddHandler answer.Tick, Sub()
+                                    For Each prompt As Form In Application.OpenForms
+                                        If prompt IsNot form Then
+                                            answer.Stop()
+                                            prompt.Controls.OfType(Of TextBox)().Single().Text = examName
+                                            CType(prompt.AcceptButton, Button).PerformClick()
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+        answer.Start()
+        form.Show()
+        answer.Dispose()
+    End Sub
+
+    Private Sub Click(ByVal button As String)
+        CType(form.Controls(button), Button).PerformClick()
+    End Sub
+
+    Private Function Shown(ByVal label As String) As String
+        Return form.Controls(label).Text
+    End Function
+
+    ' Runs a statement on the folder's exam.mdb, values bound to its ? markers in order, and
+    ' returns the first column of the first row.
+    Private Function Sql(ByVal statement As String, ByVal ParamArray values() As Object) As String
+        Using connection As New SqliteConnection("Data Source=" & Path.Combine(folder, "exam.mdb"))
+            connection.Open()
+            Using command As New SqliteCommand(statement, connection)
+                For Each value As Object In values
+                    command.Parameters.Add(New SqliteParameter() With {.Value = value})
+                Next
+                Return Convert.ToString(command.ExecuteScalar())
+            End Using
+        End Using
+    End Function
+
+    ' Every row that has a grade column filled, as 科目:高一,高二,高三 joined by ;.
+    Private Function Filled() As String
+        Return Sql("SELECT group_concat(科目 || ':' || ifnull(高一, '') || ',' || ifnull(高二, '') || ',' || ifnull(高三, ''), ';') " &
+                   "FROM [970101] WHERE ifnull(高一, '') || ifnull(高二, '') || ifnull(高三, '') <> ''")
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If form IsNot Nothing Then form.Dispose()
+        Environment.CurrentDirectory = home
+        Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub StartListsTheFilesOfTheFolder()
+        Start("970101", "970101_class1_2_數學.gif", "970101_class3_1_歷史.gif")
+        Assert.Equal({"970101_class1_2_數學.gif", "970101_class3_1_歷史.gif", "exam.mdb"},
+                     CType(form.Controls("File1"), ListBox).Items.Cast(Of String)())
+    End Sub
+End Class
