@@ -7,7 +7,7 @@ Public Class Form1
         '單一科目
         On Error Resume Next
         Dim sql As String
-        sql = "SELECT * From 970101 WHERE 科目='數學(自)'"
+        sql = "SELECT * From [970101] WHERE 科目='數學(自)'"
         Dim da As New OleDb.OleDbDataAdapter(sql, OleDbConnection1)
         da.Fill(ds)
         dv = ds.Tables(0).DefaultView
@@ -21,7 +21,7 @@ Public Class Form1
     Private Sub UpDateSql_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpDateSql.Click
         On Error Resume Next
         Dim sql As String
-        sql = "UPDATE " + "970101" + " SET 高三='" + "970101_class3_數學" + "' WHERE 科目='數學(自)'"
+        sql = "UPDATE " + "[970101]" + " SET 高三='" + "970101_class3_數學" + "' WHERE 科目='數學(自)'"
         Dim da As New OleDb.OleDbDataAdapter(sql, OleDbConnection1)
         da.Fill(ds)
     End Sub

@@ -78,4 +78,54 @@ Public Class Form1Tests
         Assert.Equal({"970101_class1_2_數學.gif", "970101_class3_1_歷史.gif", "exam.mdb"},
                      CType(form.Controls("File1"), ListBox).Items.Cast(Of String)())
     End Sub
+
+    <Fact>
+    Public Sub SetSqlShowsTheMathScienceRow()
+        Start("970101")
+        Sql("UPDATE [970101] SET 高一 = ?, 高二 = ?, 高三 = ? WHERE 科目 = ?", "a.gif", "b.gif", "c.gif", "數學(自)")
+        Click("SetSql")
+        Assert.Equal({"數學(自)", "a.gif", "b.gif", "c.gif"}, {Shown("Acad"), Shown("ClassE1"), Shown("ClassE2"), Shown("ClassE3")})
+    End Sub
+
+    <Fact>
+    Public Sub UpDateSqlWritesTheGrade12MathScienceFile()
+        Start("970101")
+        Click("UpDateSql")
+        Assert.Equal("數學(自):,,970101_class3_數學", Filled())
+    End Sub
+
+    <Fact>
+    Public Sub FileUPdateMdbFilesEachNameAndShowsTheLastOne()
+        Start("970101", "970101_class1_2_數學.gif")
+        Click("FileUPdateMdb")
+        Assert.Equal("數學(自):970101_class1_2_數學.gif,,", Filled())
+        Assert.Equal({"exam.mdb", ""}, {Shown("Acad"), Shown("ClassE1")})
+    End Sub
+
+    <Fact>
+    Public Sub ClaerMdbEmptiesEveryGradeColumn()
+        Start("970101")
+        Sql("UPDATE [970101] SET 高一 = ?, 高二 = ?, 高三 = ?", "a.gif", "b.gif", "c.gif")
+        Click("ClaerMdb")
+        Assert.Equal("", Filled())
+    End Sub
+
+    ' Grade digit to column, track 1 and 2 to (社) and (自), a subject renamed to its full name, a
+    ' two-character subject kept, and exam.mdb, which doesn't follow the pattern, changing nothing.
+    <Fact>
+    Public Sub FileUPdateMdbMapsNamesToRowsAndColumns()
+        Start("970101", "970101_class2_1_歷史.gif", "970101_class3_2_生物.gif", "970101_class1_0_應用.gif", "970101_class2_0_國文.gif")
+        Click("FileUPdateMdb")
+        Assert.Equal("國文:,970101_class2_0_國文.gif,;歷史(社):,970101_class2_1_歷史.gif,;" &
+                     "生物(自):,,970101_class3_2_生物.gif;應用文:970101_class1_0_應用.gif,,", Filled())
+    End Sub
+
+    <Fact>
+    Public Sub AnExamWithNoTableChangesNothing()
+        Start("960101", "970101_class1_2_數學.gif")
+        Sql("UPDATE [970101] SET 高三 = ? WHERE 科目 = ?", "c.gif", "國文")
+        Click("FileUPdateMdb")
+        Click("ClaerMdb")
+        Assert.Equal("國文:,,c.gif", Filled())
+    End Sub
 End Class
