@@ -5,14 +5,8 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
     Public Class FileListBox
         Inherits System.Windows.Forms.ListBox
 
-        Private mPattern As String
-
-        Public Property Pattern() As String
-            Get
-                Return mPattern
-            End Get
+        Public WriteOnly Property Pattern() As String
             Set(ByVal value As String)
-                mPattern = value
                 Dim names() As String = System.IO.Directory.GetFiles(System.IO.Directory.GetCurrentDirectory(), value)
                 For i As Integer = 0 To names.Length - 1
                     names(i) = System.IO.Path.GetFileName(names(i))
