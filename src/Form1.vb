@@ -9,7 +9,9 @@ Public Class Form1
         Dim sql As String
         sql = "SELECT * From [970101] WHERE 科目='數學(自)'"
         Dim da As New OleDb.OleDbDataAdapter(sql, OleDbConnection1)
+        ds.Clear()
         da.Fill(ds)
+        If Err.Number <> 0 Then MsgBox(Err.Description)
         dv = ds.Tables(0).DefaultView
 
         Acad.DataBindings.Add("Text", dv, "科目")
@@ -24,6 +26,7 @@ Public Class Form1
         sql = "UPDATE " + "[970101]" + " SET 高三='" + "970101_class3_數學" + "' WHERE 科目='數學(自)'"
         Dim da As New OleDb.OleDbDataAdapter(sql, OleDbConnection1)
         da.Fill(ds)
+        If Err.Number <> 0 Then MsgBox(Err.Description)
     End Sub
 
     Private Sub FileUPdateMdb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileUPdateMdb.Click
@@ -53,6 +56,8 @@ Public Class Form1
                     sql = "高二"
                 Case 3
                     sql = "高三"
+                Case Else
+                    sql = ""
             End Select
 
             ' Track 1 adds (社) and track 2 adds (自); subjects not listed keep their two-character
@@ -94,9 +99,10 @@ Public Class Form1
             da.SelectCommand.Parameters.AddWithValue("@科目", DBsql)
             ' Fill runs the UPDATE through its SelectCommand and opens and closes the connection
             ' itself.
-            da.Fill(ds)
+            If sql <> "" Then da.Fill(ds)
 
         Next
+        If Err.Number <> 0 Then MsgBox(Err.Description)
     End Sub
 
     Private Sub ClaerMdb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClaerMdb.Click
@@ -107,6 +113,7 @@ Public Class Form1
         sql = "UPDATE [" + Replace(YearTime, "]", "]]") + "] SET 高一='',高二='',高三=''"
         Dim da As New OleDb.OleDbDataAdapter(sql, OleDbConnection1)
         da.Fill(ds)
+        If Err.Number <> 0 Then MsgBox(Err.Description)
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

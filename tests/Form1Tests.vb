@@ -22,20 +22,27 @@ Public Class Form1Tests
         Next
         Environment.CurrentDirectory = folder
         form = New Form1
-        Dim answer As New Timer With {.Interval = 50}
-        AddHandler answer.Tick, Sub()
-                                    For Each prompt As Form In Application.OpenForms
-                                        If prompt IsNot form Then
-                                            answer.Stop()
-                                            prompt.Controls.OfType(Of TextBox)().Single().Text = examName
-                                            CType(prompt.AcceptButton, Button).PerformClick()
-                                            Exit For
-                                        End If
-                                    Next
-                                End Sub
-        answer.Start()
+        OnNextWindow(Sub(prompt)
+                         prompt.Controls.OfType(Of TextBox)().Single().Text = examName
+                         CType(prompt.AcceptButton, Button).PerformClick()
+                     End Sub)
         form.Show()
-        answer.Dispose()
+    End Sub
+
+    ' Hands the next window that opens over this test's form, such as the exam-name prompt or a
+    ' message box, to answer.
+    Private Sub OnNextWindow(ByVal answer As Action(Of Form))
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each window As Form In Application.OpenForms
+                                       If window IsNot form AndAlso Not form.IsDisposed Then
+                                           timer.Dispose()
+                                           answer(window)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
     End Sub
 
     Private Sub Click(ByVal button As String)
@@ -121,11 +128,18 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub AnExamWithNoTableChangesNothing()
+    Public Sub AnExamWithNoTableChangesNothingAndSaysSo()
         Start("960101", "970101_class1_2_數學.gif")
         Sql("UPDATE [970101] SET 高三 = ? WHERE 科目 = ?", "c.gif", "國文")
-        Click("FileUPdateMdb")
-        Click("ClaerMdb")
+        Dim told As New List(Of String)
+        For Each button As String In {"FileUPdateMdb", "ClaerMdb"}
+            OnNextWindow(Sub(message)
+                             told.Add(button)
+                             message.Close()
+                         End Sub)
+            Click(button)
+        Next
+        Assert.Equal({"FileUPdateMdb", "ClaerMdb"}, told)
         Assert.Equal("國文:,,c.gif", Filled())
     End Sub
 End Class
