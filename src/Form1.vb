@@ -3,7 +3,7 @@ Public Class Form1
     Dim dv As New DataView
     Dim YearTime As String
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetSql.Click
+    Private Sub SetSql_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetSql.Click
         '單一科目
         On Error Resume Next
         Dim sql As String
