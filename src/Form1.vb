@@ -33,73 +33,73 @@ Public Class Form1
         '970101_class1_math_s.gif
         On Error Resume Next
 
-        Dim x As String
+        Dim fileName As String
         Dim i As Integer
-        Dim sql As String
-        Dim class123 As String
+        Dim column As String
+        Dim track As String
         Dim subject As String
-        Dim SChars As String
-        Dim DBsql As String
+        Dim grade As String
+        Dim rowKey As String
 
         For i = 0 To File1.Items.Count - 1
-            x = File1.Items(i)
+            fileName = File1.Items(i)
             ' Mid is 1-based: after a prefix such as "970101_class", character 13 is the grade
             ' digit, 15 the track digit, and 17 to 18 the two-character subject.
-            SChars = Mid(File1.Items(i), 13, 1)
-            class123 = Mid(File1.Items(i), 15, 1)
+            grade = Mid(File1.Items(i), 13, 1)
+            track = Mid(File1.Items(i), 15, 1)
             subject = Mid(File1.Items(i), 17, 2)
-            DBsql = subject
-            Select Case SChars
+            rowKey = subject
+            Select Case grade
                 Case 1
-                    sql = "高一"
+                    column = "高一"
                 Case 2
-                    sql = "高二"
+                    column = "高二"
                 Case 3
-                    sql = "高三"
+                    column = "高三"
                 Case Else
-                    sql = ""
+                    column = ""
             End Select
 
             ' Track 1 adds (社) and track 2 adds (自); subjects not listed keep their two-character
             ' text as the row key.
-            Select Case class123
+            Select Case track
                 Case 1
-                    If subject = "數學" Then DBsql = "數學(社)"
-                    If subject = "歷史" Then DBsql = "歷史(社)"
-                    If subject = "地理" Then DBsql = "地理(社)"
-                    If subject = "生物" Then DBsql = "生物(社)"
-                    If subject = "公民" Then DBsql = "公民(社)"
+                    If subject = "數學" Then rowKey = "數學(社)"
+                    If subject = "歷史" Then rowKey = "歷史(社)"
+                    If subject = "地理" Then rowKey = "地理(社)"
+                    If subject = "生物" Then rowKey = "生物(社)"
+                    If subject = "公民" Then rowKey = "公民(社)"
                 Case 2
-                    If subject = "數學" Then DBsql = "數學(自)"
-                    If subject = "歷史" Then DBsql = "歷史(自)"
-                    If subject = "地理" Then DBsql = "地理(自)"
-                    If subject = "生物" Then DBsql = "生物(自)"
-                    If subject = "公民" Then DBsql = "公民(自)"
+                    If subject = "數學" Then rowKey = "數學(自)"
+                    If subject = "歷史" Then rowKey = "歷史(自)"
+                    If subject = "地理" Then rowKey = "地理(自)"
+                    If subject = "生物" Then rowKey = "生物(自)"
+                    If subject = "公民" Then rowKey = "公民(自)"
             End Select
-            If subject = "應用" Then DBsql = "應用文"
-            If subject = "論孟" Then DBsql = "論孟選讀"
+            If subject = "應用" Then rowKey = "應用文"
+            If subject = "論孟" Then rowKey = "論孟選讀"
 
 
-            If subject = "英作" Then DBsql = "英文作文"
-            If subject = "電腦" Then DBsql = "資訊科技概論"
-            If subject = "生涯" Then DBsql = "生涯規劃"
-            If subject = "生命" Then DBsql = "生命教育"
-            Acad.Text = x
-            ClassE1.Text = DBsql
+            If subject = "英作" Then rowKey = "英文作文"
+            If subject = "電腦" Then rowKey = "資訊科技概論"
+            If subject = "生涯" Then rowKey = "生涯規劃"
+            If subject = "生命" Then rowKey = "生命教育"
+            Acad.Text = fileName
+            ClassE1.Text = rowKey
 
-            Dim ss As String
+            Dim sql As String
             ' Doubling ] keeps the typed exam name inside one bracketed table name; the column
             ' name comes only from the three fixed grade names.
-            ss = "UPDATE [" + Replace(YearTime, "]", "]]") + "] SET " + sql + " = ? WHERE 科目= ?"
+            sql = "UPDATE [" + Replace(YearTime, "]", "]]") + "] SET " + column + " = ? WHERE 科目= ?"
 
-            Dim da As New OleDb.OleDbDataAdapter(ss, OleDbConnection1)
+            Dim da As New OleDb.OleDbDataAdapter(sql, OleDbConnection1)
             ' OLE DB matches ? markers by position, not by name, so the file name must be added
             ' before the subject.
-            da.SelectCommand.Parameters.AddWithValue("@值", x)
-            da.SelectCommand.Parameters.AddWithValue("@科目", DBsql)
+            da.SelectCommand.Parameters.AddWithValue("@值", fileName)
+            da.SelectCommand.Parameters.AddWithValue("@科目", rowKey)
             ' Fill runs the UPDATE through its SelectCommand and opens and closes the connection
             ' itself.
-            If sql <> "" Then da.Fill(ds)
+            If column <> "" Then da.Fill(ds)
 
         Next
         If Err.Number <> 0 Then MsgBox(Err.Description)
